@@ -1,0 +1,72 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Saves and puts back the product's registry values that the tests change, and answers the
+''' modal dialogs that the code under test opens.
+''' </summary>
+Module TestHelpers
+    Const ProductKey As String = "Software\WinXP Manager"
+
+    Sub WithProductValues(ByVal firstUse As String, ByVal password As String, ByVal body As Action)
+        ' Mono drops every open handle of a key when one of them closes, so none is kept across body.
+        Dim saved As Object() = SetValues(firstUse, password)
+        Try
+            body()
+        Finally
+            SetValues(saved(0), saved(1))
+        End Try
+    End Sub
+
+    Private Function SetValues(ByVal firstUse As Object, ByVal password As Object) As Object()
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(ProductKey)
+            Dim old As Object() = {key.GetValue("FirstUse"), key.GetValue("Password")}
+            SetOrDelete(key, "FirstUse", firstUse)
+            SetOrDelete(key, "Password", password)
+            Return old
+        End Using
+    End Function
+
+    Function DaysAgo(ByVal days As Integer) As String
+        Return Date.Today.AddDays(-days).ToString("yyyy-MM-dd")
+    End Function
+
+    Function ReadFirstUse() As Object
+        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(ProductKey)
+            Return key.GetValue("FirstUse")
+        End Using
+    End Function
+
+    Private Sub SetOrDelete(ByVal key As RegistryKey, ByVal name As String, ByVal value As Object)
+        If value Is Nothing Then key.DeleteValue(name, False) Else key.SetValue(name, value)
+    End Sub
+
+    ''' <summary>
+    ''' When the next form opens, types text into its text box and presses its OK button, or its
+    ''' Cancel button when text is Nothing.
+    ''' </summary>
+    Sub AnswerNextDialog(ByVal text As String)
+        Dim opened As Integer = Application.OpenForms.Count
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   If Application.OpenForms.Count <= opened Then Exit Sub
+                                   timer.Dispose()
+                                   Dim dialog As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                   If text Is Nothing Then
+                                       dialog.CancelButton.PerformClick()
+                                   Else
+                                       FindControl(Of TextBox)(dialog).Text = text
+                                       dialog.AcceptButton.PerformClick()
+                                   End If
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Function FindControl(Of T As Control)(ByVal parent As Control) As T
+        For Each child As Control In parent.Controls
+            If TypeOf child Is T Then Return CType(child, T)
+            Dim found As T = FindControl(Of T)(child)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+End Module
