@@ -36,7 +36,7 @@ Public Class PasswordTests
                 Assert.True(DeterminePassword.DeterminePWD())
                 AnswerNextDialog("wrong")
                 Assert.False(DeterminePassword.DeterminePWD())
-                AnswerNextDialog(Nothing)
+                AnswerNextDialog(Nothing, "Cancel")
                 Assert.False(DeterminePassword.DeterminePWD())
             End Sub)
     End Sub

@@ -41,32 +41,56 @@ Module TestHelpers
     End Sub
 
     ''' <summary>
-    ''' When the next form opens, types text into its text box and presses its OK button, or its
-    ''' Cancel button when text is Nothing.
+    ''' When the next form opens, types text into its text box unless text is Nothing, and presses
+    ''' the button with the given caption.
     ''' </summary>
-    Sub AnswerNextDialog(ByVal text As String)
+    Sub AnswerNextDialog(ByVal text As String, Optional ByVal button As String = "OK")
         Dim opened As Integer = Application.OpenForms.Count
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    If Application.OpenForms.Count <= opened Then Exit Sub
                                    timer.Dispose()
                                    Dim dialog As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                                   If text Is Nothing Then
-                                       dialog.CancelButton.PerformClick()
-                                   Else
-                                       FindControl(Of TextBox)(dialog).Text = text
-                                       dialog.AcceptButton.PerformClick()
-                                   End If
+                                   If text IsNot Nothing Then FindControl(Of TextBox)(dialog, Nothing).Text = text
+                                   FindControl(Of Button)(dialog, button).PerformClick()
                                End Sub
         timer.Start()
     End Sub
 
-    Function FindControl(Of T As Control)(ByVal parent As Control) As T
+    Function FindControl(Of T As Control)(ByVal parent As Control, ByVal caption As String) As T
         For Each child As Control In parent.Controls
-            If TypeOf child Is T Then Return CType(child, T)
-            Dim found As T = FindControl(Of T)(child)
+            If TypeOf child Is T AndAlso (caption Is Nothing OrElse child.Text.Replace("&", "") = caption) Then Return CType(child, T)
+            Dim found As T = FindControl(Of T)(child, caption)
             If found IsNot Nothing Then Return found
         Next
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Returns an action that puts the registry key tree back as it is now, values and all.
+    ''' </summary>
+    Function SaveKeyTree(ByVal root As RegistryKey, ByVal name As String) As Action
+        Dim values As New List(Of Tuple(Of String, String, Object))
+        Dim collect As Action(Of String) = Nothing
+        collect = Sub(path As String)
+                      Using key As RegistryKey = root.OpenSubKey(path)
+                          If key Is Nothing Then Exit Sub
+                          For Each valueName As String In key.GetValueNames()
+                              values.Add(Tuple.Create(path, valueName, key.GetValue(valueName)))
+                          Next
+                          For Each subName As String In key.GetSubKeyNames()
+                              collect(path & "\" & subName)
+                          Next
+                      End Using
+                  End Sub
+        collect(name)
+        Return Sub()
+                   root.DeleteSubKeyTree(name, False)
+                   For Each value As Tuple(Of String, String, Object) In values
+                       Using key As RegistryKey = root.CreateSubKey(value.Item1)
+                           key.SetValue(value.Item2, value.Item3)
+                       End Using
+                   Next
+               End Sub
     End Function
 End Module

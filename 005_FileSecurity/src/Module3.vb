@@ -2,7 +2,6 @@ Option Explicit On
 Imports System.Runtime.InteropServices
 Imports BalloonTip.BalloonTip
 Imports System.IO
-Imports Interop.RadCtxMenu
 Imports Microsoft.Win32
 Friend Module Module3
     Public Class MyClsRegShellExtension

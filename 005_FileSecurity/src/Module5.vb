@@ -12,6 +12,8 @@ Friend Module Module5
         ''' </summary>
         Public Function shredFiles(ByVal FileName As String, ByVal ProgressBarName As ProgressBar) As Boolean
             Try
+                ' Each file is overwritten from its start.
+                rdlen = 0
                 ' Clears read-only so the write open and delete can succeed.
                 File.SetAttributes(FileName, FileAttributes.Normal)
                 Application.DoEvents()

@@ -61,7 +61,7 @@ Partial Public Class frmEncrypt
                     arrItem(0) = strSelFile
                     arrItem(1) = "Pending"
                     ObjLVI = New ListViewItem(arrItem)
-                    Me.ILEncrypt.Images.Add(MyClsIcon.GetDefaultIcon(arrItem(0), MyClsIcon.IconSize.Small, ""))
+                    Me.ILEncrypt.Images.Add(MyClsIcon.GetDefaultIcon(arrItem(0), MyClsIcon.IconSize.Small_Size, ""))
                     ' Each listed file gets its own icon appended after the image list's stock
                     ' images, so its index is the last one added. Indexes 0 and 1 are reused below
                     ' as the success and failure marks.
@@ -81,7 +81,7 @@ Partial Public Class frmEncrypt
                             arrItem(0) = strFiles
                             arrItem(1) = "Pending"
                             ObjLVI = New ListViewItem(arrItem)
-                            Me.ILEncrypt.Images.Add(MyClsIcon.GetDefaultIcon(arrItem(0), MyClsIcon.IconSize.Small, ""))
+                            Me.ILEncrypt.Images.Add(MyClsIcon.GetDefaultIcon(arrItem(0), MyClsIcon.IconSize.Small_Size, ""))
                             ObjLVI.ImageIndex = Me.ILEncrypt.Images.Count - 1
                             Me.livSelFile.Items.Add(ObjLVI)
                             System.Windows.Forms.Application.DoEvents()

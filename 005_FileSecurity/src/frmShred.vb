@@ -49,7 +49,7 @@ Public Class frmShred
                     arrItem(0) = SelectedName
                     arrItem(1) = "Pending"
                     ObjLVI = New ListViewItem(arrItem)
-                    ILShred.Images.Add(PCL.MyClsIcon.GetDefaultIcon(arrItem(0), PCL.MyClsIcon.IconSize.Small, ""))
+                    ILShred.Images.Add(PCL.MyClsIcon.GetDefaultIcon(arrItem(0), PCL.MyClsIcon.IconSize.Small_Size, ""))
                     ' Each row gets its own icon appended to ILShred, so the image list grows by
                     ' one per file listed.
                     ObjLVI.ImageIndex = ILShred.Images.Count - 1
@@ -82,7 +82,7 @@ Public Class frmShred
                             arrItem(0) = strEachFile
                             arrItem(1) = "Pending"
                             ObjLVI = New ListViewItem(arrItem)
-                            ILShred.Images.Add(PCL.MyClsIcon.GetDefaultIcon(arrItem(0), PCL.MyClsIcon.IconSize.Small, ""))
+                            ILShred.Images.Add(PCL.MyClsIcon.GetDefaultIcon(arrItem(0), PCL.MyClsIcon.IconSize.Small_Size, ""))
                             ObjLVI.ImageIndex = ILShred.Images.Count - 1
                             livSelFile.Items.Add(ObjLVI)
                             Application.DoEvents()
