@@ -9,7 +9,7 @@ Module Module1
         End Sub
         Public Function GetUpdateInfo() As Boolean
             Dim xtr As System.Xml.XmlTextReader = Nothing
-            xtr = New System.Xml.XmlTextReader("http://updates.example/xpmanager/update.xml")
+            xtr = New System.Xml.XmlTextReader(Configuration.ConfigurationManager.AppSettings("UpdateAddress"))
             xtr.DtdProcessing = Xml.DtdProcessing.Prohibit
 
             Dim node As System.Xml.XmlNodeType
