@@ -1,3 +1,4 @@
+' Stand-in for a third-party HTTP download component that can't be had (see the class below).
 Imports System.ComponentModel
 Imports System.IO
 Imports System.Net

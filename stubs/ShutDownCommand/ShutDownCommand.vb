@@ -1,3 +1,4 @@
+' Stand-in for the product's ShutDownCommand.exe: records a power-off request, powers nothing off.
 ''' <summary>
 ''' Stand-in for the product's ShutDownCommand.exe, which AppShutdown starts with "Power Off" and
 ''' which powers the computer off. This one powers nothing off: it records the request, appending
