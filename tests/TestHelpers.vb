@@ -5,7 +5,7 @@
 ''' modal dialogs that the code under test opens.
 ''' </summary>
 Module TestHelpers
-    Const ProductKey As String = "Software\WinXP Manager"
+    Const ProductKey As String = PCL.MyClsDetermineRegister.ProductKey
 
     Sub WithProductValues(ByVal firstUse As String, ByVal password As String, ByVal body As Action)
         ' Mono drops every open handle of a key when one of them closes, so none is kept across body.
