@@ -8,23 +8,18 @@ Module TestHelpers
     Const ProductKey As String = PCL.MyClsDetermineRegister.ProductKey
 
     Sub WithProductValues(ByVal firstUse As String, ByVal password As String, ByVal body As Action)
+        Dim restore As Action = SaveKeyTree(Registry.CurrentUser, ProductKey)
         ' Mono drops every open handle of a key when one of them closes, so none is kept across body.
-        Dim saved As Object() = SetValues(firstUse, password)
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(ProductKey)
+            SetOrDelete(key, "FirstUse", firstUse)
+            SetOrDelete(key, "Password", password)
+        End Using
         Try
             body()
         Finally
-            SetValues(saved(0), saved(1))
+            restore()
         End Try
     End Sub
-
-    Private Function SetValues(ByVal firstUse As Object, ByVal password As Object) As Object()
-        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(ProductKey)
-            Dim old As Object() = {key.GetValue("FirstUse"), key.GetValue("Password")}
-            SetOrDelete(key, "FirstUse", firstUse)
-            SetOrDelete(key, "Password", password)
-            Return old
-        End Using
-    End Function
 
     Function DaysAgo(ByVal days As Integer) As String
         Return Date.Today.AddDays(-days).ToString("yyyy-MM-dd")
@@ -36,7 +31,7 @@ Module TestHelpers
         End Using
     End Function
 
-    Private Sub SetOrDelete(ByVal key As RegistryKey, ByVal name As String, ByVal value As Object)
+    Private Sub SetOrDelete(ByVal key As RegistryKey, ByVal name As String, ByVal value As String)
         If value Is Nothing Then key.DeleteValue(name, False) Else key.SetValue(name, value)
     End Sub
 
