@@ -94,8 +94,11 @@ Public Class FileSecurityTests
 
     <Fact>
     Sub ShredderRemovesAFolderWithItsFiles()
-        NewFile("sub\a", 10)
-        NewFile("b", 10)
+        Dim links As String = folder & ".links"
+        IO.Directory.CreateDirectory(links)
+        For Each file As String In {NewFile(IO.Path.Combine("sub", "a"), 10), NewFile("b", 10)}
+            Process.Start("ln", String.Format("""{0}"" ""{1}""", file, IO.Path.Combine(links, IO.Path.GetFileName(file)))).WaitForExit()
+        Next
         Module2.haveComArg = True
         Module2.SelectedFileOrDir = {folder}
         Using form As New frmShred
@@ -106,6 +109,11 @@ Public Class FileSecurityTests
             form.btnShred.PerformClick()
         End Using
         Assert.False(IO.Directory.Exists(folder))
+        Assert.Equal(2, IO.Directory.GetFiles(links).Length)
+        For Each link As String In IO.Directory.GetFiles(links)
+            Assert.All(IO.File.ReadAllBytes(link), Sub(b) Assert.Equal(0, b))
+        Next
+        IO.Directory.Delete(links, True)
     End Sub
 
     <Fact>

@@ -121,7 +121,7 @@ Public Class frmShred
         "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.No Then Exit Sub
 
         StartWork()
-        For Each ObjLVI In livSelFile.Items
+        For Each ObjLVI In New ArrayList(livSelFile.Items)
             Try
                 sbpDec.Text = ObjLVI.Text
                 Application.DoEvents()
