@@ -91,7 +91,11 @@ Partial Public Class frmMain
             Try
                 Allitems(0) = curProcess.MainModule.ModuleName
             Catch ex As Exception
-                Allitems(0) = curProcess.ProcessName
+                Try
+                    Allitems(0) = curProcess.ProcessName
+                Catch
+                    Continue For
+                End Try
             End Try
             If Not BlnSystemProcess(Allitems(0)) Then
                 Allitems(1) = curProcess.Id
