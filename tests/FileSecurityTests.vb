@@ -26,6 +26,10 @@ Public Class FileSecurityTests
         Return path
     End Function
 
+    Private Sub HardLink(ByVal file As String, ByVal link As String)
+        Process.Start("ln", String.Format("""{0}"" ""{1}""", file, link)).WaitForExit()
+    End Sub
+
     ''' <summary>
     ''' Opens frmEncrypt on the given paths, as Main does for a command line, and runs one button
     ''' with the given password.
@@ -81,7 +85,7 @@ Public Class FileSecurityTests
         Dim files As String() = {NewFile("long", 250), NewFile("short", 120)}
         Dim shredder As New MyClsShredFiles, bar As New ProgressBar
         For Each file As String In files
-            Process.Start("ln", file & " " & file & ".link").WaitForExit()
+            HardLink(file, file & ".link")
         Next
         For Each file As String In files
             Assert.True(shredder.shredFiles(file, bar))
@@ -97,7 +101,7 @@ Public Class FileSecurityTests
         Dim links As String = folder & ".links"
         IO.Directory.CreateDirectory(links)
         For Each file As String In {NewFile(IO.Path.Combine("sub", "a"), 10), NewFile("b", 10)}
-            Process.Start("ln", String.Format("""{0}"" ""{1}""", file, IO.Path.Combine(links, IO.Path.GetFileName(file)))).WaitForExit()
+            HardLink(file, IO.Path.Combine(links, IO.Path.GetFileName(file)))
         Next
         Module2.haveComArg = True
         Module2.SelectedFileOrDir = {folder}
