@@ -75,6 +75,24 @@ Public Class FileSecurityTests
         Assert.False(objFE.DecryptFiles(a & ".lock", "other", bar))
         Assert.True(IO.File.Exists(a & ".lock"))
         Assert.False(IO.File.Exists(a))
+        ' A file that already holds the plain name, or that a name without the dot points at, is
+        ' left as it is.
+        Dim other As Byte() = IO.File.ReadAllBytes(NewFile("a.txt", 20))
+        Assert.False(objFE.DecryptFiles(a & ".lock", "other", bar))
+        IO.File.Copy(a & ".lock", a & "block")
+        objFE.DecryptFiles(a & "block", "other", bar)
+        Assert.Equal(other, IO.File.ReadAllBytes(a))
+    End Sub
+
+    <Fact>
+    Sub PasswordsLongerThanSixteenCharactersWork()
+        Dim objFE As New MyClsEncryptFile, bar As New ProgressBar
+        For Each password As String In {"twenty characters ok", "a password of forty characters in length"}
+            Dim a As String = NewFile("a.txt", 300), bytes As Byte() = IO.File.ReadAllBytes(a)
+            Assert.True(objFE.EncryptFiles(a, password, bar))
+            Assert.True(objFE.DecryptFiles(a & ".lock", password, bar))
+            Assert.Equal(bytes, IO.File.ReadAllBytes(a))
+        Next
     End Sub
 
     ''' <summary>
@@ -118,6 +136,33 @@ Public Class FileSecurityTests
             Assert.All(IO.File.ReadAllBytes(link), Sub(b) Assert.Equal(0, b))
         Next
         IO.Directory.Delete(links, True)
+    End Sub
+
+    <Fact>
+    Sub AFolderWithAFileThatFailsToShredIsKept()
+        Dim a As String = NewFile(IO.Path.Combine("sub", "a"), 10), b As String = NewFile("b", 10)
+        Dim bytes As Byte() = IO.File.ReadAllBytes(b)
+        Module2.haveComArg = True
+        Module2.SelectedFileOrDir = {folder}
+        ' Held open, b cannot be opened for writing, so it fails to shred.
+        Using open As New IO.FileStream(b, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None), form As New frmShred
+            form.chkDoneClose.Checked = False
+            form.Show()
+            AnswerNextDialog(Nothing, "Yes")
+            form.btnShred.PerformClick()
+            Assert.Equal({b & " Aborted", folder & " Aborted"}, form.livSelFile.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " " & i.SubItems(1).Text))
+        End Using
+        Assert.False(IO.File.Exists(a))
+        Assert.Equal(bytes, IO.File.ReadAllBytes(b))
+    End Sub
+
+    <Fact>
+    Sub ShadeFillsTheWholeBackgroundOfAPlacedControl()
+        Dim label As New Label With {.Location = New Point(50, 30), .Size = New Size(100, 40)}
+        DrawShadeColor(label, Color.Red, Color.Blue)
+        Dim shade As Bitmap = CType(label.BackgroundImage, Bitmap)
+        Assert.NotEqual(Color.Black.ToArgb(), shade.GetPixel(1, 1).ToArgb())
+        Assert.NotEqual(Color.Black.ToArgb(), shade.GetPixel(98, 38).ToArgb())
     End Sub
 
     <Fact>

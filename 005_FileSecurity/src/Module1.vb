@@ -53,7 +53,7 @@ Module Module1
                 While Poss < Lenght
                     Contor = fin.Read(Input, 0, 100)
                     encStream.Write(Input, 0, Contor)
-                    Poss = Convert.ToInt32(Poss + Contor)
+                    Poss = Poss + Contor
                     ProessbarName.Value = (Poss / Lenght) * 100
                 End While
                 encStream.Close()
@@ -66,6 +66,8 @@ Module Module1
                 ProessbarName.Value = 0
                 Return True
             Catch
+                If fout IsNot Nothing Then fout.Close()
+                If fin IsNot Nothing Then fin.Close()
                 File.Delete(LockFile)
                 ProessbarName.Value = 0
                 Return False
@@ -75,13 +77,15 @@ Module Module1
         Private Function ProKey(ByVal strKey As String) As Byte()
             Dim i, Lenght As Byte
             Dim Chei() As Byte
+            ' The key is padded to the next cipher key size, 16, 24 or 32 bytes, and cut at 32.
+            Dim Size As Byte = If(strKey.Length <= 16, 16, If(strKey.Length <= 24, 24, 32))
             Lenght = strKey.Length
-            If Lenght < 16 Then
-                For i = Lenght + 1 To 16
+            If Lenght < Size Then
+                For i = Lenght + 1 To Size
                     strKey = strKey & "A"
                 Next
             End If
-            Lenght = strKey.Length - 1
+            Lenght = Size - 1
             For i = 0 To Lenght
                 ReDim Preserve Chei(i)
                 Chei(i) = Asc(strKey.Chars(i))
@@ -92,7 +96,7 @@ Module Module1
         Public Function DecryptFiles(ByVal FileName As String, ByVal Key As String, ByVal ProessbarName As System.Windows.Forms.ProgressBar) As Boolean
             finfo = New FileInfo(FileName)        'Saving File Attributes.
             fa = finfo.Attributes
-            If FileName.Substring(FileName.Length - 4, 4) = "lock" Then
+            If FileName.EndsWith(".lock") Then
                 unLockFile = FileName.Remove(FileName.Length - 5, 5)
             Else
                 Return True
@@ -104,8 +108,11 @@ Module Module1
                 Dim CryptoProviderUni As SymmetricAlgorithm
                 Dim Lenght As Long
                 Dim IV() As Byte = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16}
+                ' fout is Nothing until this call creates the plain file, so the Catch deletes no
+                ' file that was there before.
+                fout = Nothing
                 fin = New FileStream(FileName, FileMode.Open, FileAccess.Read)
-                fout = New FileStream(unLockFile, FileMode.OpenOrCreate, FileAccess.Write)
+                fout = New FileStream(unLockFile, FileMode.CreateNew, FileAccess.Write)
                 fout.SetLength(0)
                 ReDim Input(100)
                 Poss = 0
@@ -116,7 +123,7 @@ Module Module1
                 While Poss < Lenght
                     Contor = fin.Read(Input, 0, 100)
                     encStream.Write(Input, 0, Contor)
-                    Poss = Convert.ToInt32(Poss + Contor)
+                    Poss = Poss + Contor
                     ProessbarName.Value = (Poss / Lenght) * 100
                 End While
                 encStream.Close()
@@ -132,7 +139,7 @@ Module Module1
                 If fout IsNot Nothing Then fout.Close()
                 If fin IsNot Nothing Then fin.Close()
                 System.Windows.Forms.Application.DoEvents()
-                File.Delete(unLockFile)
+                If fout IsNot Nothing Then File.Delete(unLockFile)
                 ProessbarName.Value = 0
                 Return False
             End Try

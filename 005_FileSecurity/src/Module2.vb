@@ -18,8 +18,8 @@ Module Module2
         Return (pbKeyState(20) <> 0)
     End Function
     Public Sub DrawShadeColor(ByVal controlName As System.Windows.Forms.Control, ByVal startColor As System.Drawing.Color, ByVal endColor As System.Drawing.Color)
-        Dim drawRect As New Rectangle(controlName.Location.X, _
-                                 controlName.Location.Y, _
+        Dim drawRect As New Rectangle(0, _
+                                 0, _
                                  controlName.Width, _
                                  controlName.Height)
         Dim srcBitmap As New Bitmap(drawRect.Width, drawRect.Height, _

@@ -11,6 +11,7 @@ Friend Module Module5
         ''' deletes it. Any exception returns False.
         ''' </summary>
         Public Function shredFiles(ByVal FileName As String, ByVal ProgressBarName As ProgressBar) As Boolean
+            Dim fs As FileStream = Nothing
             Try
                 ' Each file is overwritten from its start.
                 rdlen = 0
@@ -19,14 +20,14 @@ Friend Module Module5
                 Application.DoEvents()
 
                 ' create a new filestream object
-                Dim fs As FileStream = New FileStream(FileName, FileMode.Open, FileAccess.ReadWrite)
+                fs = New FileStream(FileName, FileMode.Open, FileAccess.ReadWrite)
 
                 ' get the length
                 Dim flen As Long = fs.Length
 
                 While rdlen < flen
                     fs.Write(bin, 0, 100)
-                    rdlen = Convert.ToInt32(rdlen + len)
+                    rdlen = rdlen + len
 
                     ' Clamp so the bar ends at 100, e.g. 250 bytes gives 40, 80, 100.
                     If rdlen > flen Then rdlen = flen
@@ -39,6 +40,7 @@ Friend Module Module5
                 File.Delete(FileName)
                 Return True
             Catch
+                If fs IsNot Nothing Then fs.Close()
                 Return False
             End Try
         End Function

@@ -123,8 +123,7 @@ Partial Public Class frmEncrypt
                 Me.StartWork()
                 Me.Text = "Encrypting..."
                 For Each ObjLVI In Me.livSelFile.Items
-                    ' An exception on one item is swallowed, so the loop goes on and that row
-                    ' keeps its in-progress text.
+                    ' An exception on one item marks that row Aborted and the loop goes on.
                     Try
                         Me.sbpDec.Text = ObjLVI.Text
                         System.Windows.Forms.Application.DoEvents()
@@ -150,6 +149,8 @@ Partial Public Class frmEncrypt
                         End If
                         ObjLVI.Selected = False
                     Catch
+                        ObjLVI.SubItems.Item(1).Text = "Aborted"
+                        ObjLVI.ImageIndex = 1
                     End Try
                 Next
                 Me.EndWork("Encrypt files finished!")
@@ -198,6 +199,8 @@ Partial Public Class frmEncrypt
                         End If
                         ObjLVI.Selected = False
                     Catch
+                        ObjLVI.SubItems.Item(1).Text = "Aborted"
+                        ObjLVI.ImageIndex = 1
                     End Try
                 Next
                 Me.EndWork("Decrypt files finished!")

@@ -61,8 +61,8 @@ Public Class frmShred
                 Catch
                 End Try
             Else
-                ' The folder is recorded before its files are read, so it is still deleted at the
-                ' end even if listing fails.
+                ' The folder is recorded before its files are read, so it is still dealt with at
+                ' the end even if listing fails; one that still holds files is kept.
                 Try
                     'save selected folder
                     ReDim Preserve SelFolders(lngFileCount)
@@ -139,7 +139,8 @@ Public Class frmShred
                     ObjLVI.Remove()
                 Else
                     ObjLVI.SubItems(1).Text = "Aborted"
-                    ObjLVI.ImageIndex = 0
+                    ' ILShred holds only the listed files' icons, so a failed row shows none.
+                    ObjLVI.ImageIndex = -1
                 End If
             Catch
             End Try
@@ -163,9 +164,13 @@ Public Class frmShred
     Private Sub delFolderes()
         Dim eachFolder As String
         For Each eachFolder In SelFolders
-            ' This recursive delete also removes anything left inside, including files that failed
-            ' to shred, without overwriting them.
-            System.IO.Directory.Delete(eachFolder, True)
+            ' The delete is recursive only when no file is left inside, so a folder that still holds
+            ' one that failed to shred or was never listed is kept and listed as Aborted.
+            Try
+                System.IO.Directory.Delete(eachFolder, Directory.GetFiles(eachFolder, "*", SearchOption.AllDirectories).Length = 0)
+            Catch
+                livSelFile.Items.Add(New ListViewItem(New String() {eachFolder, "Aborted"}))
+            End Try
             Application.DoEvents()
         Next eachFolder
     End Sub
