@@ -6,27 +6,31 @@ Public Class UpdaterTests
     Private Shared ReadOnly Setup As Byte() = Enumerable.Range(0, 20000).Select(Function(i) CByte(i Mod 251)).ToArray()
 
     ''' <summary>
-    ''' Serves update.xml, naming the given version, and the setup file at the address that the
-    ''' tests' App.config gives Updater, until disposed.
+    ''' Serves update.xml, naming the given version, and the setup file unless told not to, at the
+    ''' address that the tests' App.config gives Updater, until disposed. Other paths are not found.
     ''' </summary>
     Private Class UpdateServer
         Implements IDisposable
         Private ReadOnly listener As New HttpListener
 
-        Public Sub New(ByVal version As String)
+        Public Sub New(ByVal version As String, Optional ByVal withSetup As Boolean = True)
             Dim files As New Dictionary(Of String, Byte()) From {
                 {"/xpmanager/update.xml", Text.Encoding.UTF8.GetBytes("<?xml version=""1.0""?><update version=""" & version &
-                    """ downloadurl="" http://127.0.0.1:8765/xpmanager/setup.exe "" recentchanges=""Faster;Smaller"" />")},
-                {"/xpmanager/setup.exe", Setup}}
+                    """ downloadurl="" http://127.0.0.1:8765/xpmanager/setup.exe "" recentchanges=""Faster;Smaller"" />")}}
+            If withSetup Then files.Add("/xpmanager/setup.exe", Setup)
             listener.Prefixes.Add("http://127.0.0.1:8765/")
             listener.Start()
             Dim worker As New Thread(Sub()
                                          Try
                                              Do
                                                  Dim context As HttpListenerContext = listener.GetContext()
-                                                 Dim body As Byte() = files(context.Request.Url.AbsolutePath)
-                                                 context.Response.ContentLength64 = body.Length
-                                                 context.Response.OutputStream.Write(body, 0, body.Length)
+                                                 Dim body As Byte() = Nothing
+                                                 If files.TryGetValue(context.Request.Url.AbsolutePath, body) Then
+                                                     context.Response.ContentLength64 = body.Length
+                                                     context.Response.OutputStream.Write(body, 0, body.Length)
+                                                 Else
+                                                     context.Response.StatusCode = 404
+                                                 End If
                                                  context.Response.Close()
                                              Loop
                                          Catch ' the listener was closed
@@ -51,6 +55,24 @@ Public Class UpdaterTests
             Assert.Equal("Faster;Smaller", info.RecentChanges)
             Assert.False(New Module1.MyClsGetUpdateInfo("1.0.1").GetUpdateInfo())
         End Using
+        ' Each part counts as a number, so 1.10 comes after 1.9.
+        Using New UpdateServer("1.10")
+            Assert.True(New Module1.MyClsGetUpdateInfo("1.9").GetUpdateInfo())
+        End Using
+        Using New UpdateServer("1.9")
+            Assert.False(New Module1.MyClsGetUpdateInfo("1.10").GetUpdateInfo())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub WithoutTheRunningVersionUpdaterEndsQuietly()
+        WithProductValues(Nothing, Nothing,
+                          Sub()
+                              Dim updater As Process = Process.Start(New ProcessStartInfo("mono", "Updater.exe") With {
+                                  .UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+                              updater.WaitForExit()
+                              Assert.Equal(0, updater.ExitCode)
+                          End Sub)
     End Sub
 
     ''' <summary>
@@ -72,6 +94,16 @@ Public Class UpdaterTests
             Assert.True(form.WizardPage2.Visible)
             Assert.Equal("2.0", form.lblNewVersion.Text)
             Assert.Equal("Faster" & Environment.NewLine & "Smaller", form.txtRecentChanges.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub AFailedDownloadLeavesTheWizardOnItsPage()
+        Using server As New UpdateServer("2.0", False), form As frmUpdater = RunWizard(2)
+            AnswerNextDialog(Nothing)
+            FindControl(Of Button)(form.AdvancedWizard1, "Next >").PerformClick()
+            Assert.True(form.WizardPage3.Visible)
+            Assert.True(FindControl(Of Button)(form.AdvancedWizard1, "Next >").Enabled)
         End Using
     End Sub
 

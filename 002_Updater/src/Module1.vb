@@ -39,8 +39,9 @@ Module Module1
             End Try
         End Function
         Private Function UpdateValid(ByVal OriginalVersion As String, ByVal NewVersion As String) As Boolean
-            OriginalVersion = OriginalVersion.Replace(".", Nothing)
-            NewVersion = NewVersion.Replace(".", Nothing)
+            ' Each part is padded to five digits, so 1.10 reads 0000100010 and 1.9 reads 0000100009.
+            OriginalVersion = String.Join("", Array.ConvertAll(OriginalVersion.Split("."c), Function(p) p.PadLeft(5, "0"c)))
+            NewVersion = String.Join("", Array.ConvertAll(NewVersion.Split("."c), Function(p) p.PadLeft(5, "0"c)))
             Dim OriginalLen, NewLen As Byte
             OriginalLen = OriginalVersion.Length
             NewLen = NewVersion.Length
@@ -53,7 +54,7 @@ Module Module1
                     OriginalVersion = OriginalVersion & "0"
                 Next
             End If
-            If CInt(NewVersion) > CInt(OriginalVersion) Then Return True
+            If CDec(NewVersion) > CDec(OriginalVersion) Then Return True
         End Function
     End Class
 End Module

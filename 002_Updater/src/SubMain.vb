@@ -21,6 +21,8 @@ Module SubMain
             MessageBox.Show(ex.Message)
             End
         End Try
+        ' The running version comes from the program that starts this one.
+        If comArg.Length = 0 Then End
         leftLogo = My.Resources.leftLogo
         Dim frmUpdater As New Updater.frmUpdater(comArg(0))
         frmUpdater.Show()

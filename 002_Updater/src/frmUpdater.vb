@@ -5,6 +5,8 @@ Public Class frmUpdater
     Dim downloadURL As String
     '---下载完成---
     Dim downCompleted As Boolean = False
+    '---下载失败的原因---
+    Dim downError As String = Nothing
 
     '---构造函数---
     Public Sub New(ByVal OriginalVersion As String)
@@ -57,9 +59,17 @@ Public Class frmUpdater
                 AdvancedWizard1.NextButtonEnabled = False
 
                 DownloadFile()
-                While Not downCompleted
+                While Not downCompleted AndAlso downError Is Nothing
                     Application.DoEvents()
                 End While
+                If downError IsNot Nothing Then
+                    MessageBox.Show(downError, "Download failed", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    downError = Nothing
+                    PanDownStatus.Visible = False
+                    AdvancedWizard1.BackButtonEnabled = True
+                    AdvancedWizard1.NextButtonEnabled = True
+                    Exit Sub
+                End If
 
                 Threading.Thread.Sleep(3000)
                 PanDownStatus.Visible = False
@@ -142,6 +152,10 @@ Public Class frmUpdater
             Downloader1.Cancel()
             downCompleted = True
         End If
+    End Sub
+
+    Private Sub Downloader1_DownloadFailed(ByVal Message As String) Handles Downloader1.DownloadFailed
+        downError = Message
     End Sub
 
     Private Sub lnkEmail_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkEmail.LinkClicked

@@ -13,6 +13,8 @@ Public Class Downloader
     Inherits Component
 
     Public Event DownloadStatus(ByVal PercentComplete As Integer, ByVal BytesTransferred As Integer, ByVal TotalBytes As Integer)
+    ''' <summary>Raised instead of the last DownloadStatus when the download fails or ends early.</summary>
+    Public Event DownloadFailed(ByVal Message As String)
 
     Public Property SynchronizingObject As ISynchronizeInvoke
     Private Cancelled As Boolean
@@ -23,8 +25,8 @@ Public Class Downloader
 
     ''' <summary>
     ''' Starts the download and returns at once. DownloadStatus is raised as data arrives, the last
-    ''' time with BytesTransferred equal to TotalBytes, once the file is complete on disk. The two
-    ''' flags are True at the only call and change nothing here.
+    ''' time with BytesTransferred equal to TotalBytes, once the file is complete on disk, or else
+    ''' DownloadFailed is raised. The two flags are True at the only call and change nothing here.
     ''' </summary>
     Public Sub Download(ByVal URL As String, ByVal FileName As String, ByVal Flag1 As Boolean, ByVal Flag2 As Boolean)
         Cancelled = False
@@ -39,25 +41,34 @@ Public Class Downloader
     End Sub
 
     Private Sub Fetch(ByVal URL As String, ByVal FileName As String)
-        Using response As WebResponse = WebRequest.Create(URL).GetResponse()
-            Dim total As Integer = CInt(response.ContentLength)
-            Dim transferred As Integer = 0
-            Dim buffer(8191) As Byte
-            Using source As Stream = response.GetResponseStream(), target As New FileStream(FileName, FileMode.Create)
-                Do
-                    Dim count As Integer = source.Read(buffer, 0, buffer.Length)
-                    If count = 0 OrElse Cancelled Then Exit Do
-                    target.Write(buffer, 0, count)
-                    transferred += count
-                    If transferred < total Then Report(transferred, total)
-                Loop
+        Try
+            Using response As WebResponse = WebRequest.Create(URL).GetResponse()
+                Dim total As Integer = CInt(response.ContentLength)
+                Dim transferred As Integer = 0
+                Dim buffer(8191) As Byte
+                Using source As Stream = response.GetResponseStream(), target As New FileStream(FileName, FileMode.Create)
+                    Do
+                        Dim count As Integer = source.Read(buffer, 0, buffer.Length)
+                        If count = 0 OrElse Cancelled Then Exit Do
+                        target.Write(buffer, 0, count)
+                        transferred += count
+                        If transferred < total Then Report(transferred, total)
+                    Loop
+                End Using
+                If Cancelled Then Return
+                If transferred < total Then Throw New IOException("The connection closed after " & transferred & " of " & total & " bytes.")
+                Report(transferred, If(total > 0, total, transferred))
             End Using
-            If Not Cancelled Then Report(transferred, If(total > 0, total, transferred))
-        End Using
+        Catch ex As Exception
+            Raise(Sub() RaiseEvent DownloadFailed(ex.Message))
+        End Try
     End Sub
 
     Private Sub Report(ByVal transferred As Integer, ByVal total As Integer)
-        Dim raise As Action = Sub() RaiseEvent DownloadStatus(CInt(transferred * 100L \ total), transferred, total)
-        If SynchronizingObject Is Nothing Then raise() Else SynchronizingObject.Invoke(raise, Nothing)
+        Raise(Sub() RaiseEvent DownloadStatus(CInt(transferred * 100L \ total), transferred, total))
+    End Sub
+
+    Private Sub Raise(ByVal handler As Action)
+        If SynchronizingObject Is Nothing Then handler() Else SynchronizingObject.Invoke(handler, Nothing)
     End Sub
 End Class
