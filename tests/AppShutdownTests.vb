@@ -24,6 +24,35 @@ Public Class AppShutdownTests
     End Sub
 
     <Fact>
+    Sub WatchingReadsTheProcessorUseOfTheSelectedProcess()
+        Dim busy As Process = Process.Start("bash", "-c ""while :; do :; done""")
+        Dim idle As Process = Process.Start("bash", "-c ""sleep 30; :""")
+        Try
+            Using form As New frmMain
+                form.Show()
+                Assert.EndsWith(": 0%", ReadUsage(form, idle))
+                Assert.DoesNotMatch(": 0%$", ReadUsage(form, busy))
+            End Using
+        Finally
+            busy.Kill()
+            idle.Kill()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Selects the row of the given process and gives the timer three ticks to read its use.
+    ''' </summary>
+    Private Function ReadUsage(ByVal form As frmMain, ByVal watched As Process) As String
+        form.livPrograms.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = CStr(watched.Id)).Selected = True
+        Dim readUntil As Date = Now.AddSeconds(3.5)
+        While Now < readUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        Return form.lblCpuTip.Text
+    End Function
+
+    <Fact>
     Sub GetFilePathStartsAtTheDriveLetterOrGivesNothing()
         Assert.Equal("C:\Tools\a.exe", Module1.GetFilePath("\??\C:\Tools\a.exe"))
         Assert.Null(Module1.GetFilePath("/usr/bin/a"))

@@ -58,6 +58,8 @@ Partial Public Class frmMain
     End Sub
     Private Sub Reset()
         blnStart = False
+        ' Selecting a new item starts the timer again.
+        Me.Timer1.Enabled = False
         Me.btnOK.Text = "Watch"
         TotalStopTime = 0
         Me.lblCpuTip.Text = "CPU Usage: 0%"
@@ -75,6 +77,10 @@ Partial Public Class frmMain
     End Sub
     Private Sub btnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         Me.livPrograms.Items.Clear()
+        ' The icons added by the last listing go; index 0 stays as the default.
+        For i As Integer = Me.ILFile.Images.Count - 1 To 1 Step -1
+            Me.ILFile.Images.RemoveAt(i)
+        Next
         Call GetAllApplication()
     End Sub
 
@@ -97,7 +103,8 @@ Partial Public Class frmMain
                     Continue For
                 End Try
             End Try
-            If Not BlnSystemProcess(Allitems(0)) Then
+            ' A name read from ProcessName lacks the .exe that the list of system processes holds.
+            If Not BlnSystemProcess(Allitems(0)) AndAlso Not BlnSystemProcess(Allitems(0) & ".exe") Then
                 Allitems(1) = curProcess.Id
 
                 ProcessItem = New ListViewItem(Allitems)
@@ -112,6 +119,7 @@ Partial Public Class frmMain
                     fileIcon = PCL.MyClsIcon.GetDefaultIcon(GetFilePath(FileFullName), PCL.MyClsIcon.IconSize.Small_Size, "")
                     If Not fileIcon Is Nothing Then
                         Me.ILFile.Images.Add(fileIcon)
+                        fileIcon.Dispose()
                         ProcessItem.ImageIndex = Me.ILFile.Images.Count - 1
                     Else
                         ' Index 0 is the default icon from the designer image stream.
@@ -157,8 +165,9 @@ Partial Public Class frmMain
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Try
-            ' The counter instance is looked up by process name, not by Id.
-            objPC.InstanceName = objProcess.ProcessName
+            ' Mono names each process's counter instance "Id/name", so the Id picks the watched
+            ' process among others of the same name.
+            objPC.InstanceName = objProcess.Id & "/" & objProcess.ProcessName
             perCount = objPC.NextValue
             Me.lblCpuTip.Text = "CPU Usage for Selected Process: " & perCount & "%"
 
