@@ -45,8 +45,11 @@ Module Module1
             Else
                 gr.DrawLine(Greencolor, newpt, lastpt)
             End If
+            gr.Dispose()
 
         Next
+        Redcolor.Dispose()
+        Greencolor.Dispose()
     End Sub
 
     Public Sub SetProcessWorkingSetSize()
