@@ -1,6 +1,5 @@
 Option Explicit On 
 Imports System.Runtime.InteropServices
-Imports BalloonTip.BalloonTip
 Imports System.IO
 Imports Microsoft.Win32
 Friend Module Module3
