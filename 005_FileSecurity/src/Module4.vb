@@ -23,10 +23,9 @@ Module Module4
             End
         End Try
 
-        ' Nothing for an Integer is 0, so this is true whenever arguments were passed.
-        If comArg.Length <> Nothing Then  'deal with the file paths sent from cmd
+        If comArg.Length <> 0 Then  'deal with the file paths sent from cmd
             haveComArg = True
-            For comArgItem As Integer = Nothing To comArg.Length - 1
+            For comArgItem As Integer = 0 To comArg.Length - 1
                 ' Rejoins arguments that were split at spaces, each prefixed with one space.
                 SelectedFileOrDir1 += " " & comArg(comArgItem)
             Next
