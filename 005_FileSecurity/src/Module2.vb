@@ -14,8 +14,8 @@ Module Module2
         ' GetKeyboardState writes 256 bytes, so the buffer must hold indexes 0 to 255.
         Dim pbKeyState(255) As Byte
         Call GetKeyboardState(pbKeyState(0))
-        ' Byte 20 is the Caps Lock key (VK_CAPITAL). Any nonzero value counts as on.
-        Return (pbKeyState(20) <> 0)
+        ' Any nonzero value counts as on.
+        Return (pbKeyState(Keys.CapsLock) <> 0)
     End Function
     Public Sub DrawShadeColor(ByVal controlName As System.Windows.Forms.Control, ByVal startColor As System.Drawing.Color, ByVal endColor As System.Drawing.Color)
         Dim drawRect As New Rectangle(0, _

@@ -26,7 +26,7 @@ Friend Module Module5
                 Dim flen As Long = fs.Length
 
                 While rdlen < flen
-                    fs.Write(bin, 0, 100)
+                    fs.Write(bin, 0, len)
                     rdlen = rdlen + len
 
                     ' Clamp so the bar ends at 100, e.g. 250 bytes gives 40, 80, 100.
