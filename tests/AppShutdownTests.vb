@@ -53,6 +53,21 @@ Public Class AppShutdownTests
     End Function
 
     <Fact>
+    Sub EndKeyOntoAnEndedApplicationBuildsTheListAgain()
+        Using form As New frmMain
+            form.Show()
+            form.livPrograms.Items.Add(New ListViewItem({"ended", "99999999"}))
+            form.livPrograms.Items(0).Selected = True
+            Dim endKey As Message = Message.Create(form.livPrograms.Handle, &H100, New IntPtr(Keys.End), IntPtr.Zero)
+            form.livPrograms.PreProcessMessage(endKey)
+            Application.DoEvents()
+            Assert.DoesNotContain("99999999", form.livPrograms.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+            Assert.False(form.btnOK.Enabled)
+            Assert.Equal("Watched Application:", form.lblProcessName.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Sub GetFilePathStartsAtTheDriveLetterOrGivesNothing()
         Assert.Equal("C:\Tools\a.exe", Module1.GetFilePath("\??\C:\Tools\a.exe"))
         Assert.Null(Module1.GetFilePath("/usr/bin/a"))

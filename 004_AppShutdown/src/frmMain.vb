@@ -208,8 +208,9 @@ Partial Public Class frmMain
                 Me.btnOK.Enabled = False
             End If
         Catch ex As Exception
-            ' The process may have exited since the list was built.
-            Call Reset()
+            ' The process may have exited since the list was built. Reset rebuilds the list, so it
+            ' waits until the list view has finished handling the click or key that selected the row.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Reset))
         End Try
     End Sub
 
